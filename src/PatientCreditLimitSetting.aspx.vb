@@ -401,7 +401,7 @@ Partial Class OP_PatientCreditLimitSetting
                 txtPatient.Focus()
             End If
         Catch ex As Exception
-            genfun.RunScript(Me, "ShowError('Failed to Load','Error');", True)
+            genfun.RunScript(Me, "ShowError('Error','Failed to Load');", True)
             genFunc.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
