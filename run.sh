@@ -30,6 +30,7 @@ serve() {
     nginx -c "$ROOT/nginx.conf" &
     NGINX=$!
     trap 'kill $NGINX $FASTCGI 2>/dev/null; wait' EXIT
+    trap 'exit 130' INT TERM
     for _ in $(seq 60); do
         curl -sf -o /dev/null "$SITE" && return
         sleep 1
