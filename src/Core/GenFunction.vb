@@ -12,14 +12,11 @@ Namespace Cylaza.Mediware.CAS.Core
         End Function
 
         ''' <summary>
-        ''' Parses the text exactly in the format. False, with result left as it was, for text that
-        ''' does not fit or a date that does not exist.
+        ''' Parses the text exactly in the format; False for text that does not fit or a date that
+        ''' does not exist.
         ''' </summary>
         Public Function ConvertToDate(ByVal text As String, ByRef result As Date, ByVal format As String) As Boolean
-            Dim parsed As Date
-            If Not Date.TryParseExact(text, format, CultureInfo.InvariantCulture, DateTimeStyles.None, parsed) Then Return False
-            result = parsed
-            Return True
+            Return Date.TryParseExact(text, format, CultureInfo.InvariantCulture, DateTimeStyles.None, result)
         End Function
 
         ''' <summary>
