@@ -28,7 +28,7 @@ Public Class PageTests
         Assert.Equal("F/30", d("GenderAge"))
         Assert.Equal("12 Main St, Town, 600001", d("Address"))
         Assert.Equal(Today(), d("fromdate"))
-        Assert.Equal(Date.Today.AddDays(30).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), d("todate"))
+        Assert.Equal(Today(30), d("todate"))
         Assert.Equal("1234.50", d("existing"))
         Assert.Equal("200.00", d("used"))
         Assert.Equal("1234.50", d("Current"))
@@ -63,7 +63,7 @@ Public Class PageTests
     <Fact>
     Public Sub SaveRefusesAToDateBeforeTheFromDate()
         Dim patient As String = NewPatient()
-        Dim answer As String = PostBack(OpenPage(), "btSave", "txtPatient", patient, "txtTodate", Date.Today.AddDays(-1).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "txtCurrent", "100")
+        Dim answer As String = PostBack(OpenPage(), "btSave", "txtPatient", patient, "txtTodate", Today(-1), "txtCurrent", "100")
         Assert.Contains("ShowError('Warning','To date should be greater than or equal to from date');", answer)
         Assert.Equal(0L, Sql("SELECT count(*) FROM op_credit WHERE pt_no = @p0", patient))
     End Sub

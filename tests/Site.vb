@@ -42,8 +42,9 @@ Module Site
             "VALUES (@p0, @p1, current_date, @p2, @p3, @p4, 'test', '', now())", patientNo, customerCode, toDate, limit, given)
     End Sub
 
-    Function Today() As String
-        Return Date.Today.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+    ''' <summary>Today, or that many days from today, as the page shows dates.</summary>
+    Function Today(Optional ByVal days As Integer = 0) As String
+        Return Date.Today.AddDays(days).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Function OpenPage() As String
