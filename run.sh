@@ -15,7 +15,11 @@ prepare() {
         apt-get update
         DEBIAN_FRONTEND=noninteractive apt-get install -y $missing
     fi
-    service postgresql start
+    if ! pg_isready -q; then
+        # A machine image can keep a stopped server's socket lock, naming a PID that another process has now.
+        pidof postgres >/dev/null || rm -f /var/run/postgresql/.s.PGSQL.*.lock
+        service postgresql start
+    fi
     su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname = 'mediware'\"" | grep -q 1 ||
         su postgres -c "psql -c \"CREATE ROLE mediware LOGIN PASSWORD 'mediware'\""
     su postgres -c "psql -tAc \"SELECT 1 FROM pg_database WHERE datname = 'mediware'\"" | grep -q 1 ||
