@@ -16,7 +16,7 @@ Public Class BusinessTests
             .CreditLimit = 1500D, .beforecreditlimit = 1000, .Remarks = "raised"})
         Assert.Equal(patient, saved.PatientNo)
         Dim row As DataRow = New InsuranceBLL().GetCreditLimit(patient, customer).Rows(0)
-        Assert.Equal(1L, Sql("SELECT count(*) FROM op_credit WHERE pt_no = @p0", patient))
+        Assert.Equal(1L, GetValue("SELECT count(*) FROM op_credit WHERE pt_no = @p0", patient))
         Assert.Equal(1500D, row("CREDIT_LIMIT"))
         Assert.Equal(300D, row("CREDIT_GIVEN"))
         Assert.Equal("raised", row("opc_remarks"))

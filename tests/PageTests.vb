@@ -1,3 +1,4 @@
+Imports Cylaza.Mediware.CAS.Domain
 Imports Xunit
 
 ''' <summary>
@@ -6,7 +7,7 @@ Imports Xunit
 Public Class PageTests
     <Fact>
     Public Sub OpenShowsTodayAndZeroAmountsInTheHospitalsDecimals()
-        Dim decimals As Integer = CInt(Sql("SELECT hsp_decimal FROM hospital"))
+        Dim decimals As Integer = CInt(GetValue("SELECT hsp_decimal FROM hospital"))
         Dim page As String = OpenPage()
         Assert.Equal(CStr(decimals), FieldValue(page, "hfDecimalCount"))
         Assert.Equal(Today(), FieldValue(page, "txtFromdate"))
@@ -47,7 +48,7 @@ Public Class PageTests
         Dim patient As String = NewPatient(customer)
         Dim answer As String = PostBack(OpenPage(), "btSave", "txtPatient", patient, "hdnCustomerCode", customer, "txtCurrent", "2500", "txtRemarks", "new")
         Assert.Contains("ShowError('Info','Data Saved Successfully');", answer)
-        Assert.Equal(2500D, CDec(Sql("SELECT credit_limit FROM op_credit WHERE pt_no = @p0 AND cuc_code = @p1", patient, customer)))
+        Assert.Equal(2500D, CDec(GetValue("SELECT credit_limit FROM op_credit WHERE pt_no = @p0 AND cuc_code = @p1", patient, customer)))
     End Sub
 
     <Fact>
@@ -57,7 +58,7 @@ Public Class PageTests
         AddCredit(patient, customer, 5000D, 1200D, Date.Today)
         Dim answer As String = PostBack(OpenPage(), "btSave", "txtPatient", patient, "hdnCustomerCode", customer, "txtCurrent", "4000")
         Assert.Contains("ShowError('Warning','Credit limit alreay used.", answer)
-        Assert.Equal(5000D, CDec(Sql("SELECT credit_limit FROM op_credit WHERE pt_no = @p0", patient)))
+        Assert.Equal(5000D, CDec(GetValue("SELECT credit_limit FROM op_credit WHERE pt_no = @p0", patient)))
     End Sub
 
     <Fact>
@@ -65,7 +66,7 @@ Public Class PageTests
         Dim patient As String = NewPatient()
         Dim answer As String = PostBack(OpenPage(), "btSave", "txtPatient", patient, "txtTodate", Today(-1), "txtCurrent", "100")
         Assert.Contains("ShowError('Warning','To date should be greater than or equal to from date');", answer)
-        Assert.Equal(0L, Sql("SELECT count(*) FROM op_credit WHERE pt_no = @p0", patient))
+        Assert.Equal(0L, GetValue("SELECT count(*) FROM op_credit WHERE pt_no = @p0", patient))
     End Sub
 
     <Fact>

@@ -4,7 +4,7 @@ Imports System.Net
 Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Web.Script.Serialization
-Imports Npgsql
+Imports Cylaza.Mediware.CAS.Domain
 
 ''' <summary>
 ''' The running site and its database, as the tests reach them: HTTP to the page, SQL for the rows
@@ -17,28 +17,16 @@ Module Site
         Return "T" & Guid.NewGuid().ToString("N").Substring(0, 12).ToUpperInvariant()
     End Function
 
-    Function Sql(ByVal text As String, ByVal ParamArray values() As Object) As Object
-        Using connection As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("Mediware").ConnectionString)
-            connection.Open()
-            Using command As New NpgsqlCommand(text, connection)
-                For i As Integer = 0 To values.Length - 1
-                    command.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                Return command.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
     ''' <summary>A new patient born 30 years ago; a customer too where a code is given.</summary>
     Function NewPatient(Optional ByVal customerCode As String = Nothing) As String
         Dim number As String = NewNumber()
-        Sql("INSERT INTO patient VALUES (@p0, 'Test Patient', 'F', current_date - interval '30 years', '12 Main St', ' ', NULL, 'Town', '600001')", number)
-        If customerCode IsNot Nothing Then Sql("INSERT INTO customer VALUES (@p0, 'Customer ' || @p0)", customerCode)
+        GetValue("INSERT INTO patient VALUES (@p0, 'Test Patient', 'F', current_date - interval '30 years', '12 Main St', ' ', NULL, 'Town', '600001')", number)
+        If customerCode IsNot Nothing Then GetValue("INSERT INTO customer VALUES (@p0, 'Customer ' || @p0)", customerCode)
         Return number
     End Function
 
     Sub AddCredit(ByVal patientNo As String, ByVal customerCode As String, ByVal limit As Decimal, ByVal given As Decimal, ByVal toDate As Date)
-        Sql("INSERT INTO op_credit (pt_no, cuc_code, from_date, to_date, credit_limit, credit_given, opc_remarks, usc_name, eddate) " &
+        GetValue("INSERT INTO op_credit (pt_no, cuc_code, from_date, to_date, credit_limit, credit_given, opc_remarks, usc_name, eddate) " &
             "VALUES (@p0, @p1, current_date, @p2, @p3, @p4, 'test', '', now())", patientNo, customerCode, toDate, limit, given)
     End Sub
 
