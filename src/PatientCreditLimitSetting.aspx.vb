@@ -21,7 +21,7 @@ Partial Class OP_PatientCreditLimitSetting
         _HospitalDto = _HospitalBll.Retrieve(_criteria)(0)
         ' Set on every request, postbacks included, so clear() and btSave_Click always format
         ' amounts with the current hospital decimal count.
-        hfDecimalCount.Value = Convert.ToDecimal(_HospitalDto.HospitalDecimal)
+        hfDecimalCount.Value = _HospitalDto.HospitalDecimal
         If (Not IsPostBack) Then
             ' The dd/MM/yyyy format must match the format btSave_Click parses with ConvertToDate.
             txtFromdate.Value = System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InstalledUICulture) & ""
