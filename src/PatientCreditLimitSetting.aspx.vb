@@ -24,8 +24,8 @@ Partial Class OP_PatientCreditLimitSetting
         hfDecimalCount.Value = _HospitalDto.HospitalDecimal
         If (Not IsPostBack) Then
             ' The dd/MM/yyyy format must match the format btSave_Click parses with ConvertToDate.
-            txtFromdate.Value = System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InstalledUICulture) & ""
-            txtTodate.Value = System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InstalledUICulture) & ""
+            txtFromdate.Value = System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InstalledUICulture)
+            txtTodate.Value = System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InstalledUICulture)
             clear()
         End If
     End Sub
@@ -36,8 +36,8 @@ Partial Class OP_PatientCreditLimitSetting
         txtPatName.Value = ""
         lblGender.InnerText = ""
         txtAddress.Value = ""
-        txtFromdate.Value = System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InstalledUICulture) & ""
-        txtTodate.Value = System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InstalledUICulture) & ""
+        txtFromdate.Value = System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InstalledUICulture)
+        txtTodate.Value = System.DateTime.Now.ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InstalledUICulture)
         ' TriState.False turns off digit grouping. For example, 1234.5 with 2 decimals gives
         ' "1234.50", not "1,234.50". This keeps the value readable by Val and by the numeric
         ' comparisons in btSave_Click.
