@@ -374,7 +374,6 @@ Partial Class OP_PatientCreditLimitSetting
     ''' </summary>
     Private Sub GridView()
         Dim insbll As New Cylaza.Mediware.CAS.Domain.InsuranceBLL
-        Dim genFunc As New GenFunction
         Try
             grdPatients.Visible = True
             Dim patno As String = txtPatient.Value
@@ -402,7 +401,7 @@ Partial Class OP_PatientCreditLimitSetting
             End If
         Catch ex As Exception
             genfun.RunScript(Me, "ShowError('Error','Failed to Load');", True)
-            genFunc.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            genfun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
 
